@@ -117,7 +117,7 @@ Public Class JobTests
         diagram.Delete()
         Assert.Equal(1, channels.Update(New DataRow() {channel}))
         Assert.Equal(1, diagrams.Update(data.Tables("sysdiagrams")))
-        Assert.Equal(Of Object)("V5 item changed", Assert.Single(StandIn.Rows(newsItems.GetData(), "Title", "V5 item changed"))("Title"))
+        Assert.Single(StandIn.Rows(newsItems.GetData(), "Title", "V5 item changed"))
         Assert.Empty(StandIn.Rows(channels.GetData(), "Title", "V5 channel"))
         Assert.Empty(StandIn.Rows(diagrams.GetData(), "name", "V5 diagram"))
     End Sub

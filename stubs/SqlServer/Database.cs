@@ -10,11 +10,11 @@ using SQLitePCL;
 
 namespace SqlServer;
 
-public enum ColumnType { Int, DateTime, VarChar, NVarChar, VarBinary }
+enum ColumnType { Int, DateTime, VarChar, NVarChar, VarBinary }
 
 /// <summary>What one statement gave: a result set (Names, Types, Rows), or for INSERT, UPDATE and
 /// DELETE the count of rows it changed.</summary>
-public sealed class Outcome
+sealed class Outcome
 {
     public string[] Names;
     public ColumnType[] Types;
@@ -23,7 +23,7 @@ public sealed class Outcome
     public byte Command;
 }
 
-public sealed class Database : IDisposable
+sealed class Database : IDisposable
 {
     static readonly CultureInfo Invariant = CultureInfo.InvariantCulture;
     static readonly DateTime Epoch = new DateTime(1900, 1, 1);

@@ -323,19 +323,15 @@ public sealed class TdsServer : IDisposable
     {
         if (value == null)
             return null;
+        if (type == ColumnType.Int)
+            return BitConverter.GetBytes(Convert.ToInt32(value));
+        if (value is byte[] bytes)
+            return bytes;
         string text = Convert.ToString(value, CultureInfo.InvariantCulture);
-        switch (type)
-        {
-            case ColumnType.Int:
-                return BitConverter.GetBytes(Convert.ToInt32(value));
-            case ColumnType.DateTime:
-                (int days, uint ticks) = Database.DateParts(text);
-                return BitConverter.GetBytes(days).Concat(BitConverter.GetBytes(ticks)).ToArray();
-            case ColumnType.VarBinary:
-                return value as byte[] ?? Ansi.GetBytes(text);
-            default:
-                return (type == ColumnType.VarChar ? Ansi : Encoding.Unicode).GetBytes(text);
-        }
+        if (type != ColumnType.DateTime)
+            return (type == ColumnType.NVarChar ? Encoding.Unicode : Ansi).GetBytes(text);
+        (int days, uint ticks) = Database.DateParts(text);
+        return BitConverter.GetBytes(days).Concat(BitConverter.GetBytes(ticks)).ToArray();
     }
 
     static void Error(BinaryWriter w, string message)
