@@ -1,6 +1,6 @@
 CREATE TABLE [dbo].[Folder] (
     [FolderID] INTEGER IDENTITY(1,1) PRIMARY KEY,
-    [FolderName] VARCHAR(50) NOT NULL
+    [FolderName] NVARCHAR(50) NOT NULL
 );
 
 CREATE TABLE [dbo].[Channel] (

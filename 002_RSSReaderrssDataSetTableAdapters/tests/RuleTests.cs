@@ -28,6 +28,18 @@ namespace RSSReader.Tests {
         }
         
         [Fact]
+        public void FolderNamesOutsideCodePage1252AreKeptAndSaved() {
+            FolderTableAdapter folders = new FolderTableAdapter();
+            folders.Insert("Новости");
+            rssDataSet.FolderDataTable read = folders.GetData();
+            DataRow row = Assert.Single(StandIn.Rows(read, "FolderName", "Новости"));
+            
+            row["FolderName"] = "Новости, прочитанные";
+            Assert.Equal(1, folders.Update(read));
+            Assert.Equal("Новости, прочитанные", Assert.Single(StandIn.Rows(folders.GetData(), "FolderID", row["FolderID"]))["FolderName"]);
+        }
+        
+        [Fact]
         public void NullWhereTheColumnIsNotNullThrowsArgumentNullException() {
             DateTime day = new DateTime(2026, 5, 1);
             Assert.Equal("Original_FolderName", Assert.Throws<ArgumentNullException>(() => new FolderTableAdapter().Update("Name", 1, null, 1)).ParamName);
