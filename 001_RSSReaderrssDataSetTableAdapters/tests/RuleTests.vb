@@ -92,7 +92,7 @@ Public Class RuleTests
     End Sub
     
     <Fact>
-    Public Sub RowsAddedToADataTableGetTheirDatabaseIDs()
+    Public Sub RowsAddedToADataTableGetTheirDatabaseIDsAndNoIDIsGivenTwice()
         Dim folders As New FolderTableAdapter
         Dim table As rssDataSet.FolderDataTable = folders.GetData()
         Dim first As DataRow = table.Rows.Add(Nothing, "Added first")
@@ -104,5 +104,9 @@ Public Class RuleTests
         Dim read As DataTable = folders.GetData()
         Assert.Equal(Of Object)("Added first", Assert.Single(StandIn.Rows(read, "FolderID", first("FolderID")))("FolderName"))
         Assert.Equal(Of Object)("Added second", Assert.Single(StandIn.Rows(read, "FolderID", second("FolderID")))("FolderName"))
+        
+        Assert.Equal(1, folders.Delete(second("FolderID"), "Added second"))
+        folders.Insert("Added after the delete")
+        Assert.True(Assert.Single(StandIn.Rows(folders.GetData(), "FolderName", "Added after the delete"))("FolderID") > second("FolderID"))
     End Sub
 End Class

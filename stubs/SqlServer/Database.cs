@@ -32,7 +32,7 @@ sealed class Database : IDisposable
     readonly SqliteConnection connection = new SqliteConnection("Data Source=:memory:");
 
     /// <summary>Opens the database file as schema dbo, and creates its tables from db/rss.sql when the
-    /// file is new.</summary>
+    /// file is new; like SQL Server's IDENTITY, AUTOINCREMENT never gives a deleted row's ID again.</summary>
     public Database(string file)
     {
         bool isNew = !File.Exists(file);
@@ -46,7 +46,8 @@ sealed class Database : IDisposable
         if (!isNew)
             return;
         using var reader = new StreamReader(typeof(Database).Assembly.GetManifestResourceStream("rss.sql"));
-        string schema = Regex.Replace(reader.ReadToEnd(), @"IDENTITY\s*\(\s*\d+\s*,\s*\d+\s*\)|\(\s*MAX\s*\)", "", RegexOptions.IgnoreCase);
+        string schema = Regex.Replace(reader.ReadToEnd(), @"\(\s*MAX\s*\)", "", RegexOptions.IgnoreCase);
+        schema = Regex.Replace(schema, @"IDENTITY\s*\(\s*\d+\s*,\s*\d+\s*\)\s*(PRIMARY KEY)", "$1 AUTOINCREMENT", RegexOptions.IgnoreCase);
         foreach (var _ in Execute(schema, new List<SqliteParameter>())) { }
     }
 
