@@ -87,6 +87,8 @@ public sealed class TdsServer : IDisposable
             catch (ObjectDisposedException) { }
             catch (InvalidDataException) { }
         }
+        lock (clients)
+            clients.Remove(client);
     }
 
     /// <summary>Reads one message, joining its packets; null when the client has gone.</summary>
