@@ -5,7 +5,7 @@ using Xunit;
 
 namespace RSSReader.Tests {
     
-    /// <summary>The rules that the C# library's jobs rest on.</summary>
+    /// <summary>The rules that the C# library's adapters rest on.</summary>
     [Collection("StandIn")]
     public class RuleTests {
         

@@ -1,4 +1,4 @@
-'''<summary>The rules that the Visual Basic library's jobs rest on.</summary>
+'''<summary>The rules that the Visual Basic library's adapters rest on.</summary>
 <Collection("StandIn")>
 Public Class RuleTests
     
